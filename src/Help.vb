@@ -1,0 +1,18 @@
+Friend Class Help
+
+    ''' <summary>
+    ''' Set once per run, so every save shares one stamp like 03-07-14_05.
+    ''' </summary>
+    Public Shared time As String = DateTime.Now.ToString("MM-dd-HH_mm")
+    Public Shared Rand As New Random
+    Public Shared object_0 As Object = New Object()
+
+    Shared Sub New()
+        Rand = New Random()
+    End Sub
+
+    Public Shared Function getProxy() As String
+        Return Convert.ToString(Class1.list_1.Item(Rand.[Next](0, Class1.list_1.Count)))
+    End Function
+
+End Class
