@@ -1,0 +1,3 @@
+Public Class Donate
+
+End Class
