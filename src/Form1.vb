@@ -64,7 +64,7 @@ Public Class Form1
             req.SslProtocols = Security.Authentication.SslProtocols.Tls12
             req.Cookies = New CookieDictionary(False)
             ' Runs on the UI thread, so the window is unresponsive until the reply arrives.
-            Result = req.Get("https://api.proxyscrape.com/v2/?request=getproxies&protocol=http&timeout=10000&country=all&ssl=all&anonymity=all", Nothing).ToString
+            Result = req.Get(My.Settings.ProxyApi & "?request=getproxies&protocol=http&timeout=10000&country=all&ssl=all&anonymity=all", Nothing).ToString
             TextBox1.Text = Result
             ' Splitting on CR and LF with empty entries dropped counts each CRLF line once, so "a
             ' CR LF b CR LF" gives 2 and an empty reply gives 0.
@@ -86,7 +86,7 @@ Public Class Form1
             tproxy.Text = "0"
             req.SslProtocols = Security.Authentication.SslProtocols.Tls12
             req.Cookies = New CookieDictionary(False)
-            Result = req.Get("https://api.proxyscrape.com/v2/?request=getproxies&protocol=socks4&timeout=10000&country=all", Nothing).ToString
+            Result = req.Get(My.Settings.ProxyApi & "?request=getproxies&protocol=socks4&timeout=10000&country=all", Nothing).ToString
             TextBox1.Text = Result
             tproxy.Text = Result.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Length.ToString
             System.IO.File.AppendAllText("Result\" & "SOCKS4" & "[" & Help.time & "]" & ".txt", Result)
@@ -104,7 +104,7 @@ Public Class Form1
             tproxy.Text = "0"
             req.SslProtocols = Security.Authentication.SslProtocols.Tls12
             req.Cookies = New CookieDictionary(False)
-            Result = req.Get("https://api.proxyscrape.com/v2/?request=getproxies&protocol=socks5&timeout=10000&country=all", Nothing).ToString
+            Result = req.Get(My.Settings.ProxyApi & "?request=getproxies&protocol=socks5&timeout=10000&country=all", Nothing).ToString
             TextBox1.Text = Result
             tproxy.Text = Result.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Length.ToString
             System.IO.File.AppendAllText("Result\" & "SOCKS5" & "[" & Help.time & "]" & ".txt", Result)

@@ -43,6 +43,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.proxyscrape.com/v2/")>  _
+        Public ReadOnly Property ProxyApi() As String
+            Get
+                Return CType(Me("ProxyApi"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
