@@ -74,6 +74,8 @@ Public Class Form1
         Catch ex As Extreme.Net.HttpException
             ' Only HttpException is caught; the response text is shown when the server replied.
             MessageBox.Show(If(req.Response IsNot Nothing, req.Response.ToString, ex.Message), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            req.Dispose()
         End Try
     End Sub
 
@@ -92,6 +94,8 @@ Public Class Form1
             System.IO.File.AppendAllText("Result\" & "SOCKS4" & "[" & Help.time & "]" & ".txt", Result)
         Catch ex As Extreme.Net.HttpException
             MessageBox.Show(If(req.Response IsNot Nothing, req.Response.ToString, ex.Message), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            req.Dispose()
         End Try
     End Sub
 
@@ -110,6 +114,8 @@ Public Class Form1
             System.IO.File.AppendAllText("Result\" & "SOCKS5" & "[" & Help.time & "]" & ".txt", Result)
         Catch ex As Extreme.Net.HttpException
             MessageBox.Show(If(req.Response IsNot Nothing, req.Response.ToString, ex.Message), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            req.Dispose()
         End Try
     End Sub
 

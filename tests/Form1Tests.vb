@@ -98,6 +98,8 @@ Public Class Form1Tests
         File.Delete(saved)
         Using Serve("/v2/")
             CType(form.Controls.Find(button, True).Single(), Button).PerformClick()
+            ' The click's request object is disposed, so it leaves no connection open.
+            Assert.Equal(0, ServicePointManager.FindServicePoint(New Uri(CStr(Proxy_Grabber_By_PJ.My.MySettings.Default("ProxyApi")))).CurrentConnections)
         End Using
         Assert.Equal(proxies, form.TextBox1.Text)
         Assert.Equal(count, form.tproxy.Text)

@@ -4,7 +4,12 @@ Imports System.IO
 Imports System.Net
 Imports System.Security.Authentication
 
+''' <summary>Each request object keeps its own connections, kept alive between its requests until it is disposed.</summary>
 Public Class HttpRequest
+    Implements IDisposable
+
+    Private ReadOnly connectionGroup As String = Guid.NewGuid().ToString()
+    Private ReadOnly servicePoints As New HashSet(Of ServicePoint)
     Public Property SslProtocols As SslProtocols
     Public Property Cookies As CookieDictionary
     ''' <summary>The last response, also when the server answered with an error status.</summary>
@@ -21,6 +26,8 @@ Public Class HttpRequest
         If request.RequestUri.Scheme = Uri.UriSchemeHttps AndAlso SslProtocols <> SslProtocols.None Then
             ServicePointManager.SecurityProtocol = CType(SslProtocols, SecurityProtocolType)
         End If
+        request.ConnectionGroupName = connectionGroup
+        servicePoints.Add(request.ServicePoint)
         request.CookieContainer = New CookieContainer
         If Cookies IsNot Nothing Then
             For Each cookie In Cookies
@@ -48,6 +55,13 @@ Public Class HttpRequest
         End Using
         Return Response
     End Function
+
+    ''' <summary>Closes this object's connections.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each point In servicePoints
+            point.CloseConnectionGroup(connectionGroup)
+        Next
+    End Sub
 End Class
 
 Public Class HttpResponse
