@@ -85,8 +85,8 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub GetProxyReturnsOneOfTheList()
-        Class1.list_1.AddRange({"192.0.2.1:80", "192.0.2.2:81"})
-        Assert.Contains(Help.getProxy(), Class1.list_1)
+        Class1.proxies.AddRange({"192.0.2.1:80", "192.0.2.2:81"})
+        Assert.Contains(Help.getProxy(), Class1.proxies)
     End Sub
 
     <Theory>
