@@ -1,7 +1,5 @@
 Imports System.IO
 Imports Extreme.Net
-Imports System.Threading
-Imports System.Web
 Public Class Form1
 
     Dim IsFormBeingDragged As Boolean = False
@@ -35,7 +33,6 @@ Public Class Form1
             temp.X += (e.X - MouseDownX)
             temp.Y += (e.Y - MouseDownY)
             Me.Location = temp
-            temp = Nothing
         End If
     End Sub
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -70,8 +67,8 @@ Public Class Form1
             ' CR LF b CR LF" gives 2 and an empty reply gives 0.
             tproxy.Text = Result.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Length.ToString
             ' This appends, and Help.time is fixed per run, so repeat clicks add to the same file.
-            System.IO.File.AppendAllText("Result\" & "Https" & "[" & Help.time & "]" & ".txt", Result)
-        Catch ex As Extreme.Net.HttpException
+            File.AppendAllText("Result\Https[" & Help.time & "].txt", Result)
+        Catch ex As HttpException
             ' Only HttpException is caught; the response text is shown when the server replied.
             MessageBox.Show(If(req.Response IsNot Nothing, req.Response.ToString, ex.Message), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
@@ -91,8 +88,8 @@ Public Class Form1
             Result = req.Get(My.Settings.ProxyApi & "?request=getproxies&protocol=socks4&timeout=10000&country=all", Nothing).ToString
             TextBox1.Text = Result
             tproxy.Text = Result.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Length.ToString
-            System.IO.File.AppendAllText("Result\" & "SOCKS4" & "[" & Help.time & "]" & ".txt", Result)
-        Catch ex As Extreme.Net.HttpException
+            File.AppendAllText("Result\SOCKS4[" & Help.time & "].txt", Result)
+        Catch ex As HttpException
             MessageBox.Show(If(req.Response IsNot Nothing, req.Response.ToString, ex.Message), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             req.Dispose()
@@ -111,8 +108,8 @@ Public Class Form1
             Result = req.Get(My.Settings.ProxyApi & "?request=getproxies&protocol=socks5&timeout=10000&country=all", Nothing).ToString
             TextBox1.Text = Result
             tproxy.Text = Result.Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Length.ToString
-            System.IO.File.AppendAllText("Result\" & "SOCKS5" & "[" & Help.time & "]" & ".txt", Result)
-        Catch ex As Extreme.Net.HttpException
+            File.AppendAllText("Result\SOCKS5[" & Help.time & "].txt", Result)
+        Catch ex As HttpException
             MessageBox.Show(If(req.Response IsNot Nothing, req.Response.ToString, ex.Message), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             req.Dispose()
